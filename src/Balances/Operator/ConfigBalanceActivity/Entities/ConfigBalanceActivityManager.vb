@@ -95,34 +95,34 @@ Namespace Balances.Operator.ConfigBalanceActivity.Entities
 
                 ' IDs 1, 2 and 3 sit at positions 0, 1 and 2. Callers should still use the
                 ' indexer, since nothing ties position to ID.
-                Dim begShift304x350 As New ConfigBalanceActivityItem
-                With begShift304x350
+                Dim endJobEol As New ConfigBalanceActivityItem
+                With endJobEol
                     .BalanceActivityID = 1
                     .BalanceActivityName = "End job EOL"
                     .BalanceActivityDescription = "Stamping"
                     .ProcessType = "S"c
                     .StandardTime = 2.1F
                 End With
-                BalanceActivityList.Add(begShift304x350)
+                BalanceActivityList.Add(endJobEol)
 
-                Dim afterDayScrewJeepSmallEquipment As New ConfigBalanceActivityItem
-                With afterDayScrewJeepSmallEquipment
+                Dim startJobFol As New ConfigBalanceActivityItem
+                With startJobFol
                     .BalanceActivityID = 2
                     .BalanceActivityName = "Start Job FOL"
                     .BalanceActivityDescription = "Stamping"
                     .ProcessType = "S"c
                     .StandardTime = 5.6F
                 End With
-                BalanceActivityList.Add(afterDayScrewJeepSmallEquipment)
-                Dim startJob As New ConfigBalanceActivityItem
-                With startJob
+                BalanceActivityList.Add(startJobFol)
+                Dim startRobot As New ConfigBalanceActivityItem
+                With startRobot
                     .BalanceActivityID = 3
                     .BalanceActivityName = "Start Robot"
                     .BalanceActivityDescription = "Assy"
                     .ProcessType = "A"c
                     .StandardTime = 9.4F
                 End With
-                BalanceActivityList.Add(startJob)
+                BalanceActivityList.Add(startRobot)
             Catch ex As Exception
                 Log.ErrorFormat(ex.StackTrace)
                 Log.Error("ConfigActivityManager() - Failed when set balance activity to list")

@@ -76,9 +76,9 @@ Namespace Balances.Operator.ConfigBalanceActivity.Entities
         ''' <summary>
         ''' Returns -1 when no item has this id. The value is matched against BalanceActivityID.
         ''' </summary>
-        Default Public ReadOnly Property BalanceActivityTypeListIndex(balanceActivityTypeID As Integer) As Integer
+        Default Public ReadOnly Property BalanceActivityTypeListIndex(balanceActivityID As Integer) As Integer
             Get
-                Return GetBalanceActivityListIndex(balanceActivityTypeID)
+                Return GetBalanceActivityListIndex(balanceActivityID)
             End Get
         End Property
 
